@@ -32,7 +32,7 @@ namespace AxAxTest {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Caption", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            return this.ocx.Caption;
+            return this.ocx.get_Caption();
         }
         
         protected override void CreateSink() {

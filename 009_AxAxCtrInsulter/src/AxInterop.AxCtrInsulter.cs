@@ -37,7 +37,7 @@ namespace AxAxCtrInsulter {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ChildrenWatching", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            return this.ocx.ChildrenWatching;
+            return this.ocx.get_ChildrenWatching();
         }
         
         /// <summary>
@@ -47,7 +47,7 @@ namespace AxAxCtrInsulter {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_InsultCategory", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            return this.ocx.InsultCategory;
+            return this.ocx.get_InsultCategory();
         }
         
         /// <summary>

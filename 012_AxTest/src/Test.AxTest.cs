@@ -79,6 +79,9 @@ System.GC.SuppressFinalize(this);
 	[Guid("5832837A-A5DB-437D-8CEA-72A329E3C29E"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FControl)] 
 	public class uctlTestClass : _uctlTest, uctlTest, __uctlTest_Event
 	{
+		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] 
+		public virtual extern void _VtblGap7_482();
+
 		[DispId(1745027072)]
 		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] 
 		public virtual extern void set_Caption([In, Out, MarshalAs(UnmanagedType.BStr)]ref string p0);

@@ -49,7 +49,7 @@ namespace AxAxCtrInsulter
                 {
                     throw new AxHost.InvalidActiveXStateException("get_Children", AxHost.ActiveXInvokeKind.MethodInvoke);
                 }
-                return this.ocx.Children;
+                return this.ocx.get_Children();
             }
         }
 
@@ -66,7 +66,7 @@ namespace AxAxCtrInsulter
                 {
                     throw new AxHost.InvalidActiveXStateException("get_InsultCategory", AxHost.ActiveXInvokeKind.MethodInvoke);
                 }
-                return this.ocx.InsultCategory;
+                return this.ocx.get_InsultCategory();
             }
         }
 
