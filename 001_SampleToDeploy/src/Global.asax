@@ -1,0 +1,1 @@
+<%@ Application Inherits="SampleToDeploy.Global" Language="C#" %>

@@ -1,0 +1,18 @@
+namespace UserService
+{
+	public partial class User
+	{
+		//Required by the Web Services Designer 
+		private System.ComponentModel.IContainer components = null;
+
+		#region Component Designer generated code
+		/// <summary>
+		/// Required method for Designer support - do not modify
+		/// the contents of this method with the code editor.
+		/// </summary>
+		private void InitializeComponent()
+		{
+		}
+		#endregion
+	}
+}
