@@ -39,7 +39,6 @@ Partial Friend Class Form1
         Me.PictureDisplay.Size = New System.Drawing.Size(462, 588)
         Me.PictureDisplay.TabIndex = 1
         Me.PictureDisplay.TabStop = False
-        Me.PictureDisplay.Visible = False
         '
         'FileList
         '
@@ -54,7 +53,6 @@ Partial Friend Class Form1
         Me.FileList.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.FileList.Size = New System.Drawing.Size(272, 584)
         Me.FileList.TabIndex = 0
-        Me.FileList.Visible = False
         '
         'Form1
         '
