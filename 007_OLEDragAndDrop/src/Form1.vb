@@ -114,26 +114,31 @@ Partial Friend Class Form1
                 SelectListItem(theString(x))
             End If
         Next x
-        PictureDisplay.Image = System.Drawing.Image.FromFile(CStr(FileList.SelectedItem))
+        ' A new selection has already shown its picture through SelectedIndexChanged.
+        If PictureDisplay.Image Is Nothing Then PictureDisplay.Image = System.Drawing.Image.FromFile(CStr(FileList.SelectedItem))
     End Sub
     Private Sub PictureDisplay_DragEnter(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DragEventArgs) Handles PictureDisplay.DragEnter
         Dim Ext As String
         Dim iData As System.Windows.Forms.IDataObject
         Dim theString() As String
+        Dim x As Integer
         Debug.WriteLine("DragEnter")
         iData = eventArgs.Data
         If iData.GetDataPresent(DataFormats.FileDrop) Then
             theString = CType(iData.GetData(DataFormats.FileDrop, True), String())
-            ' Only the first dropped file is checked, by its last four characters in upper case.
-            ' For example, "C:\pics\cat.jpg" gives ".JPG" and is accepted, while "cat.jpeg" gives
-            ' "JPEG" and is refused.
-            Ext = UCase(Microsoft.VisualBasic.Right(theString(0), 4))
-            Select Case Ext
-                Case ".BMP", ".JPG", ".GIF"
-                    eventArgs.Effect = System.Windows.Forms.DragDropEffects.Copy
-                Case Else
-                    eventArgs.Effect = System.Windows.Forms.DragDropEffects.None
-            End Select
+            ' Each dropped file is checked, by its last four characters in upper case, and one that
+            ' fails refuses the whole drop. For example, "C:\pics\cat.jpg" gives ".JPG" and is
+            ' accepted, while "cat.jpeg" gives "JPEG" and is refused.
+            For x = 0 To theString.Length - 1
+                Ext = UCase(Microsoft.VisualBasic.Right(theString(x), 4))
+                Select Case Ext
+                    Case ".BMP", ".JPG", ".GIF"
+                        eventArgs.Effect = System.Windows.Forms.DragDropEffects.Copy
+                    Case Else
+                        eventArgs.Effect = System.Windows.Forms.DragDropEffects.None
+                        Exit For
+                End Select
+            Next x
         Else
             eventArgs.Effect = System.Windows.Forms.DragDropEffects.None
         End If

@@ -15,6 +15,23 @@ Public Class Form1Tests
     End Function
 
     <Fact>
+    Public Sub StartShowsTheListAndPanel()
+        Environment.SetEnvironmentVariable("PATH", IO.Path.GetFullPath(IO.Path.Combine(Pictures, "../../stubs/Explorer")) & IO.Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        Using Form As New OLEDragAndDrop.Form1, Closer As New Timer With {.Interval = 100}
+            ' Closes the start message, the only other form that is open.
+            AddHandler Closer.Tick, Sub()
+                                        For Each Box As Form In New ArrayList(Application.OpenForms)
+                                            If Box IsNot Form Then Box.Close()
+                                        Next
+                                    End Sub
+            Closer.Start()
+            Form.Show()
+            Assert.True(Form.PictureDisplay.Visible)
+            Assert.True(Form.FileList.Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DropListsNewFilesOnceAndShowsTheLast()
         Using Form As New OLEDragAndDrop.Form1
             Drag(Form, "PictureDisplay_DragDrop", Bmp, Jpg)
@@ -32,6 +49,7 @@ Public Class Form1Tests
         Using Form As New OLEDragAndDrop.Form1
             Assert.Equal(DragDropEffects.Copy, Drag(Form, "PictureDisplay_DragEnter", "/tmp/cat.jpg").Effect)
             Assert.Equal(DragDropEffects.None, Drag(Form, "PictureDisplay_DragEnter", "/tmp/cat.jpeg").Effect)
+            Assert.Equal(DragDropEffects.None, Drag(Form, "PictureDisplay_DragEnter", "/tmp/cat.jpg", "/tmp/notes.txt").Effect)
         End Using
     End Sub
 

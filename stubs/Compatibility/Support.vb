@@ -6,7 +6,7 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
         ''' The folder the program runs from, without a trailing separator.
         ''' </summary>
         Public Function GetPath() As String
-            Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetEntryAssembly().Location)
+            Return System.AppDomain.CurrentDomain.BaseDirectory.TrimEnd(System.IO.Path.DirectorySeparatorChar)
         End Function
     End Module
 End Namespace
