@@ -33,7 +33,7 @@ namespace AxCtrInsulter
 
         public void Dispose()
         {
-            this.Finalize();
+            this.Release();
             GC.SuppressFinalize(this);
         }
     }

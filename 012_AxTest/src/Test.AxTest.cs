@@ -47,7 +47,7 @@ namespace AxTest
 		
 		public void Dispose() 
 		{
-			Finalize();
+			Release();
 System.GC.SuppressFinalize(this);
 		}		
 	}

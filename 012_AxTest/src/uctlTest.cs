@@ -1,6 +1,6 @@
 /*
  * The rest of the control's interop declarations: its source interface, the event interface that
- * .NET code sees, the coclass interface, and the event provider's Finalize.
+ * .NET code sees, the coclass interface, and the event provider's finalizer.
  */
 using System.Runtime.InteropServices;
 
@@ -26,11 +26,16 @@ namespace AxTest
 
 	internal sealed partial class __uctlTest_EventProvider
 	{
+		~__uctlTest_EventProvider()
+		{
+			Release();
+		}
+
 		/// <summary>
 		/// Disconnects the sinks still held and lets go of the connection point; where Init never
 		/// ran there is neither, and nothing is done.
 		/// </summary>
-		public void Finalize()
+		private void Release()
 		{
 			if (m_ConnectionPoint == null)
 				return;

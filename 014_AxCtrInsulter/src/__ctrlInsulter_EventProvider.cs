@@ -31,9 +31,9 @@ namespace AxCtrInsulter
 
         public void Dispose()
         {
-            // GC.SuppressFinalize after the explicit Finalize call keeps the runtime from running
+            // GC.SuppressFinalize after the explicit Release call keeps the runtime from running
             // the finalizer a second time.
-            this.Finalize();
+            this.Release();
             GC.SuppressFinalize(this);
         }
     }

@@ -1,6 +1,6 @@
 /*
  * The rest of the control's interop declarations: its source interface, the event interface that
- * .NET code sees, the coclass interface, and the event provider's Finalize.
+ * .NET code sees, the coclass interface, and the event provider's finalizer.
  */
 namespace AxCtrInsulter
 {
@@ -26,11 +26,16 @@ namespace AxCtrInsulter
 
     internal sealed partial class __ctrlInsulter_EventProvider
     {
+        ~__ctrlInsulter_EventProvider()
+        {
+            this.Release();
+        }
+
         /// <summary>
         /// Disconnects the sinks still held and lets go of the connection point; where Init never
         /// ran there is neither, and nothing is done.
         /// </summary>
-        public void Finalize()
+        private void Release()
         {
             if (this.m_ConnectionPoint == null)
             {
