@@ -18,11 +18,11 @@ namespace AxCtrInsulter
         private void Init()
         {
             UCOMIConnectionPoint ppCP = null;
-            // These raw IID bytes name the connection point to look up, and the container returns
+            // The container looks up the connection point by the event interface's IID and returns
             // it through ppCP.
-            Guid riid = new Guid(new byte[] { 0x81, 180, 0x86, 240, 0x17, 250, 0x76, 0x46, 0x9c, 0xfd, 0xfb, 0x1b, 0x19, 60, 200, 0x27 });
+            Guid riid = typeof(__ctrlInsulter).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out ppCP);
-            this.m_ConnectionPoint = (UCOMIConnectionPoint) ppCP;
+            this.m_ConnectionPoint = ppCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 

@@ -10,7 +10,7 @@ namespace AxCtrInsulter
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
 
-    [ComImport, TypeLibType(((short) 0x10d0)), Guid("4B8CFC6B-E8CE-4AF8-A4BD-2EBF59043EFF")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FHidden), Guid("4B8CFC6B-E8CE-4AF8-A4BD-2EBF59043EFF")]
     public interface _ctrlInsulter
     {
         /// <summary>
@@ -27,7 +27,7 @@ namespace AxCtrInsulter
         void set_ChildrenWatching([In, Out] ref bool p0);
     }
     [Guid("99F79D13-1A0A-4DE2-A839-46F743E0FCE1")]
-    [ComSourceInterfaces("AxCtrInsulter.__ctrlInsulter\0\0"), TypeLibType(((short) 0x20)), ClassInterface(ClassInterfaceType.None)]
+    [ComSourceInterfaces("AxCtrInsulter.__ctrlInsulter\0\0"), TypeLibType(TypeLibTypeFlags.FControl), ClassInterface(ClassInterfaceType.None)]
     [ComImport]
     public class ctrlInsulterClass : _ctrlInsulter, ctrlInsulter, __ctrlInsulter_Event
 	{

@@ -9,12 +9,12 @@ namespace AxCtrInsulter
     /// <summary>
     /// The interface the control raises its events through; it declares none.
     /// </summary>
-    [ComImport, Guid("F086B481-FA17-4676-9CFD-FB1B193CC827"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1090)]
+    [ComImport, Guid("F086B481-FA17-4676-9CFD-FB1B193CC827"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible)]
     public interface __ctrlInsulter
     {
     }
 
-    [ComEventInterface(typeof(__ctrlInsulter), typeof(__ctrlInsulter_EventProvider)), TypeLibType((short) 0x10), ComVisible(false)]
+    [ComEventInterface(typeof(__ctrlInsulter), typeof(__ctrlInsulter_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
     public interface __ctrlInsulter_Event
     {
     }

@@ -28,12 +28,12 @@ namespace AxTest
 		private void Init()
 		{
 			System.Runtime.InteropServices.UCOMIConnectionPoint pCP = null;
-			System.Guid tmp_guid = new System.Guid(new byte[] {71, 219, 77, 213, 239, 100, 138, 71, 173, 214, 238, 31, 89, 160, 245, 218});
+			System.Guid riid = typeof(__uctlTest).GUID;
 
-			// Looks up the connection point that matches the event interface ID built from the
-			// bytes above, then keeps it for attaching sinks.
-			m_ConnectionPointContainer.FindConnectionPoint(ref tmp_guid, out pCP);
-			m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint)pCP;
+			// Looks up the connection point that matches the event interface's IID, then keeps it
+			// for attaching sinks.
+			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
+			m_ConnectionPoint = pCP;
 
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
@@ -48,7 +48,7 @@ namespace AxTest
 		public void Dispose() 
 		{
 			Release();
-System.GC.SuppressFinalize(this);
+			System.GC.SuppressFinalize(this);
 		}		
 	}
 

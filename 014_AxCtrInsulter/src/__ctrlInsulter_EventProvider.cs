@@ -18,7 +18,7 @@ namespace AxCtrInsulter
         private void Init()
         {
             UCOMIConnectionPoint point = null;
-            Guid riid = new Guid(new byte[] { 0xf1, 0x65, 0x5e, 0x4c, 0xad, 0x36, 0xd8, 0x43, 0xae, 0x7d, 0x59, 0xb0, 0xac, 0xb7, 0x6c, 0xb4 });
+            Guid riid = typeof(__ctrlInsulter).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out point);
             this.m_ConnectionPoint = point;
             this.m_aEventSinkHelpers = new ArrayList();

@@ -8,7 +8,7 @@ namespace AxCtrInsulter
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
 
-    [ComImport, Guid("85EADDF0-A4F4-4116-B031-FAD4B0830D23"), TypeLibType((short) 0x10d0)]
+    [ComImport, Guid("85EADDF0-A4F4-4116-B031-FAD4B0830D23"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FHidden)]
     public interface _ctrlInsulter
     {
         /// <summary>

@@ -9,12 +9,12 @@ namespace AxCtrInsulter
     /// <summary>
     /// The interface the control raises its events through; it declares none.
     /// </summary>
-    [ComImport, Guid("4C5E65F1-36AD-43D8-AE7D-59B0ACB76CB4"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1090)]
+    [ComImport, Guid("4C5E65F1-36AD-43D8-AE7D-59B0ACB76CB4"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible)]
     public interface __ctrlInsulter
     {
     }
 
-    [ComEventInterface(typeof(__ctrlInsulter), typeof(__ctrlInsulter_EventProvider)), TypeLibType((short) 0x10), ComVisible(false)]
+    [ComEventInterface(typeof(__ctrlInsulter), typeof(__ctrlInsulter_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
     public interface __ctrlInsulter_Event
     {
     }

@@ -12,7 +12,7 @@ namespace AxCtrInsulter
     /// The source-interface string is a null-separated list ended by a double null, and it names
     /// __ctrlInsulter as the interface the control raises events through.
     /// </summary>
-    [ComImport, Guid("99F79D13-1A0A-4DE2-A839-46F743E0FCE1"), ComSourceInterfaces("AxCtrInsulter.__ctrlInsulter\0\0"), TypeLibType((short) 0x20), ClassInterface(ClassInterfaceType.None)]
+    [ComImport, Guid("99F79D13-1A0A-4DE2-A839-46F743E0FCE1"), ComSourceInterfaces("AxCtrInsulter.__ctrlInsulter\0\0"), TypeLibType(TypeLibTypeFlags.FControl), ClassInterface(ClassInterfaceType.None)]
     public class ctrlInsulterClass : _ctrlInsulter, ctrlInsulter, __ctrlInsulter_Event
     {
         [DispId(0x69020001), MethodImpl(MethodImplOptions.InternalCall)]
