@@ -58,12 +58,12 @@ Partial Friend Class Form1
     ''' to the implicit False when nothing matches.
     ''' </summary>
     Private Function EntryExists(ByVal filePath As String) As Boolean
-        Dim theString As String
-        For Each theString In FileList.Items
-            If theString.Equals(filePath) Then
+        Dim entry As String
+        For Each entry In FileList.Items
+            If entry.Equals(filePath) Then
                 Return True
             End If
-        Next theString
+        Next entry
     End Function
     ''' <summary>
     ''' Walks every entry without stopping, so if duplicates existed the last match would be the one
@@ -95,7 +95,7 @@ Partial Friend Class Form1
     End Sub
     Private Sub PictureDisplay_DragDrop(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DragEventArgs) Handles PictureDisplay.DragDrop
         Dim iData As System.Windows.Forms.IDataObject
-        Dim theString() As String
+        Dim filePaths() As String
         Dim x As Integer
         Debug.WriteLine("DragDrop")
         ' Disposing the old image releases the file that Image.FromFile holds open.
@@ -104,14 +104,14 @@ Partial Friend Class Form1
             PictureDisplay.Image = Nothing
         End If
         iData = eventArgs.Data
-        theString = CType(iData.GetData(DataFormats.FileDrop, True), String())
+        filePaths = CType(iData.GetData(DataFormats.FileDrop, True), String())
         ' Each dropped path is either appended and selected or reselected, so after a multi-file
         ' drop the last file ends up selected and shown.
-        For x = 0 To theString.Length - 1
-            If Not EntryExists(theString(x)) Then
-                FileList.SelectedIndex = FileList.Items.Add(theString(x))
+        For x = 0 To filePaths.Length - 1
+            If Not EntryExists(filePaths(x)) Then
+                FileList.SelectedIndex = FileList.Items.Add(filePaths(x))
             Else
-                SelectListItem(theString(x))
+                SelectListItem(filePaths(x))
             End If
         Next x
         ' A new selection has already shown its picture through SelectedIndexChanged.
@@ -120,17 +120,17 @@ Partial Friend Class Form1
     Private Sub PictureDisplay_DragEnter(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DragEventArgs) Handles PictureDisplay.DragEnter
         Dim Ext As String
         Dim iData As System.Windows.Forms.IDataObject
-        Dim theString() As String
+        Dim filePaths() As String
         Dim x As Integer
         Debug.WriteLine("DragEnter")
         iData = eventArgs.Data
         If iData.GetDataPresent(DataFormats.FileDrop) Then
-            theString = CType(iData.GetData(DataFormats.FileDrop, True), String())
+            filePaths = CType(iData.GetData(DataFormats.FileDrop, True), String())
             ' Each dropped file is checked, by its last four characters in upper case, and one that
             ' fails refuses the whole drop. For example, "C:\pics\cat.jpg" gives ".JPG" and is
             ' accepted, while "cat.jpeg" gives "JPEG" and is refused.
-            For x = 0 To theString.Length - 1
-                Ext = UCase(Microsoft.VisualBasic.Right(theString(x), 4))
+            For x = 0 To filePaths.Length - 1
+                Ext = UCase(Microsoft.VisualBasic.Right(filePaths(x), 4))
                 Select Case Ext
                     Case ".BMP", ".JPG", ".GIF"
                         eventArgs.Effect = System.Windows.Forms.DragDropEffects.Copy
@@ -147,9 +147,9 @@ Partial Friend Class Form1
         Dim ddeFiles As DataObject
         ' FileDrop data is an array of paths, so the single selected path is wrapped in a
         ' one-element array.
-        Dim theString(0) As String
-        theString(0) = CStr(FileList.SelectedItem)
-        ddeFiles = New System.Windows.Forms.DataObject(DataFormats.FileDrop, theString)
+        Dim filePaths(0) As String
+        filePaths(0) = CStr(FileList.SelectedItem)
+        ddeFiles = New System.Windows.Forms.DataObject(DataFormats.FileDrop, filePaths)
         PictureDisplay.DoDragDrop(ddeFiles, System.Windows.Forms.DragDropEffects.Copy)
     End Sub
     Private Sub FileList_SelectedIndexChanged(ByVal sender As Object, ByVal eventArgs As System.EventArgs) Handles FileList.SelectedIndexChanged
