@@ -22,12 +22,12 @@ namespace UserService
 		public void GetUserData(String Username, ref String FirstName, ref String LastName, ref int Age)
 		{
 			// A new component instance is created on every call and is not kept between requests.
-			VB6.BusinessComponentClass newObj = new VB6.BusinessComponentClass();
+			VB6.BusinessComponentClass oBusinessComponent = new VB6.BusinessComponentClass();
 
 			// The component takes the age as a short, so this checked cast throws an
 			// OverflowException if Age is outside -32768 to 32767, for example 40000.
 			short age = checked((short)Age);
-			newObj.GetUserData(ref Username, ref FirstName, ref LastName, ref age);
+			oBusinessComponent.GetUserData(ref Username, ref FirstName, ref LastName, ref age);
 			// The short result widens back to int without loss.
 			Age = age;
 		}
